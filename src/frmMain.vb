@@ -17,8 +17,8 @@ Public Class frmMain
         Me.Close()
         Exit Sub
 Err:
-        MsgBox(cmds(1))
-        MsgBox(cmds(2))
+        If cmds.Length > 1 Then MsgBox(cmds(1))
+        If cmds.Length > 2 Then MsgBox(cmds(2))
         MsgBox("エラーがありました")
 
 

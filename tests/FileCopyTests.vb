@@ -34,9 +34,9 @@ Public Class FileCopyTests
         Loop
     End Sub
 
-    ' Starts the program and waits until its window shows its title and both buttons.
-    Private Sub Start()
-        program = Process.Start("mono", $"""{Exe}"" ""{source}"" ""{target}""")
+    ' Starts the program with the first given number of SOURCE and TARGET and waits until its window shows its title and both buttons.
+    Private Sub Start(Optional arguments As Integer = 2)
+        program = Process.Start("mono", String.Join(" ", {Exe, source, target}.Take(arguments + 1).Select(Function(a) $"""{a}""")))
         WaitFor(Function()
                     Dim shown = Windows()
                     Return shown.ContainsKey("プログラム更新") AndAlso shown.ContainsKey("開始") AndAlso shown.ContainsKey("中止")
@@ -66,14 +66,18 @@ Public Class FileCopyTests
         Assert.Equal("new", File.ReadAllText(target))
     End Sub
 
-    <Fact>
-    Public Sub StartWithMissingSourceShowsThreeBoxesAndStaysOpen()
+    ' Shows SOURCE and TARGET as far as they were given, then the error.
+    <Theory>
+    <InlineData(2)>
+    <InlineData(1)>
+    <InlineData(0)>
+    Public Sub StartWithMissingSourceShowsBoxesAndStaysOpen(arguments As Integer)
         File.WriteAllText(target, "old")
-        Start()
+        Start(arguments)
         Click("開始")
-        PressOk()
-        PressOk()
-        PressOk()
+        For box = 0 To arguments
+            PressOk()
+        Next
         Assert.False(program.WaitForExit(2000))
         Dim shown = Windows()
         Assert.False(shown.ContainsKey("FileCopy"))
